@@ -39,7 +39,7 @@ Class HashClass
 
         Do
             builder.Append(_charArray(CInt(input Mod _charList.Length)))
-            input = CULng(input / _charList.Length)
+            input = input \ CULng(_charList.Length)
         Loop While input <> 0
 
         Return Reverse(builder.ToString())
