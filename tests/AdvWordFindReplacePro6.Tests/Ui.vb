@@ -54,6 +54,7 @@ Friend Module Ui
                          answers.Clear()
                          pending = False
                          Messages.Clear()
+                         frmOption.sameFolder = False
                          Main.Show()
                          body()
                          Assert.Empty(answers)
