@@ -10,13 +10,18 @@ Public Class WordListTests
         Return file
     End Function
 
-    Private Shared Sub loadList(ByVal kind As Func(Of frmOption, RadioButton), ByVal file As String)
-        Ui.Answer(Ui.OnOptions(Sub(o)
-                                   kind(o).Checked = True
-                                   o.btnOpenWordList.PerformClick()
-                               End Sub), Ui.PickFile(file))
-        Main.btnLoadWords.PerformClick()
+    ''' <summary>Opens a panel with its main-window button, acts on it and picks the file in its dialog.</summary>
+    Private Shared Sub throughPanel(ByVal button As Button, ByVal act As Action(Of frmOption), ByVal file As String)
+        Ui.Answer(Ui.OnOptions(act), Ui.PickFile(file))
+        button.PerformClick()
         Assert.False(Options.Visible)
+    End Sub
+
+    Private Shared Sub loadList(ByVal kind As Func(Of frmOption, RadioButton), ByVal file As String)
+        throughPanel(Main.btnLoadWords, Sub(o)
+                                            kind(o).Checked = True
+                                            o.btnOpenWordList.PerformClick()
+                                        End Sub, file)
     End Sub
 
     <Fact>
@@ -31,14 +36,12 @@ Public Class WordListTests
     End Sub
 
     Private Shared Sub import(ByVal file As String, ByVal wordOnly As Boolean, ByVal append As Boolean)
-        Ui.Answer(Ui.OnOptions(Sub(o)
-                                   o.optWordOnly.Checked = wordOnly
-                                   o.optWordAll.Checked = Not wordOnly
-                                   o.chkAppendWords.Checked = append
-                                   o.btnImportWords.PerformClick()
-                               End Sub), Ui.PickFile(file))
-        Main.btnImportWords.PerformClick()
-        Assert.False(Options.Visible)
+        throughPanel(Main.btnImportWords, Sub(o)
+                                              o.optWordOnly.Checked = wordOnly
+                                              o.optWordAll.Checked = Not wordOnly
+                                              o.chkAppendWords.Checked = append
+                                              o.btnImportWords.PerformClick()
+                                          End Sub, file)
     End Sub
 
     <Fact>
