@@ -62,7 +62,6 @@ Partial Class BuyForm
         '
         'btnClose
         '
-        Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnClose.Location = New System.Drawing.Point(256, 76)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(84, 26)
