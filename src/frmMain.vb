@@ -289,11 +289,12 @@ Public Class frmMain
                 pbFiles.Value = i + 1
                 lblProgress.Text = Path.GetFileName(source)
                 Dim target = targetPath(source)
+                Dim inPlace = String.Equals(target, source, StringComparison.OrdinalIgnoreCase)
                 Dim note As String
-                If Not String.Equals(target, source, StringComparison.OrdinalIgnoreCase) AndAlso File.Exists(target) AndAlso Not frmOption.chkOverWrite.Checked Then
+                If Not inPlace AndAlso File.Exists(target) AndAlso Not frmOption.chkOverWrite.Checked Then
                     note = msg(16)
                 Else
-                    note = replaceInFile(word, source, target, pairs, lblWords, pbWords, written)
+                    note = replaceInFile(word, source, target, inPlace, pairs, lblWords, pbWords, written)
                 End If
                 If frmOption.chkLogFile.Checked Then
                     File.AppendAllText(Path.Combine(Path.GetDirectoryName(target), "FindReplace.log"), source & ": " & note & Environment.NewLine)
@@ -310,10 +311,10 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Opens one file in Word, replaces each pair in its content and saves it as target, counting
-    ''' it in written. Returns the line for the log.
+    ''' Opens one file in Word, replaces each pair in its content and saves it (inPlace) or saves it
+    ''' as target, counting it in written. Returns the line for the log.
     ''' </summary>
-    Private Function replaceInFile(ByVal word As Object, ByVal source As String, ByVal target As String, ByVal pairs As List(Of String()), ByVal lblWords As Label, ByVal pbWords As ProgressBar, ByRef written As Integer) As String
+    Private Function replaceInFile(ByVal word As Object, ByVal source As String, ByVal target As String, ByVal inPlace As Boolean, ByVal pairs As List(Of String()), ByVal lblWords As Label, ByVal pbWords As ProgressBar, ByRef written As Integer) As String
         Dim doc As Object
         Try
             If frmOption.chkSkipPassFiles.Checked Then
@@ -338,7 +339,7 @@ Public Class frmMain
                 Application.DoEvents()
             Next
             If frmOption.chkClearHighlights.Checked Then doc.Content.HighlightColorIndex = 0
-            If String.Equals(target, source, StringComparison.OrdinalIgnoreCase) Then
+            If inPlace Then
                 doc.Save()
             Else
                 doc.SaveAs(target)
