@@ -111,14 +111,20 @@ Public Class frmMain
         Dim added As Integer = 0
         If Directory.Exists(folder) Then
             Dim scope = If(allDirectories, SearchOption.AllDirectories, SearchOption.TopDirectoryOnly)
-            For Each pattern In frmOption.Tag.ToString.Split(New Char() {","c, ";"c}, StringSplitOptions.RemoveEmptyEntries)
-                For Each file In Directory.GetFiles(folder, pattern.Trim, scope)
+            Try
+                For Each pattern In frmOption.Tag.ToString.Split(New Char() {","c, ";"c}, StringSplitOptions.RemoveEmptyEntries)
                     If GlobalVariables.stopProcess Then Exit For
-                    lblStatus.Text = msg(8, file)
-                    If addFile(file) Then added += 1
-                    Application.DoEvents()
+                    For Each file In Directory.GetFiles(folder, pattern.Trim, scope)
+                        If GlobalVariables.stopProcess Then Exit For
+                        lblStatus.Text = msg(8, file)
+                        If addFile(file) Then added += 1
+                        Application.DoEvents()
+                    Next
                 Next
-            Next
+            Catch ex As Exception
+                ' A subfolder that can't be read (access denied) ends the search.
+                alert(msg(18, ex.Message))
+            End Try
             lblStatus.Text = msg(7, added)
         Else
             alert(msg(70))

@@ -327,7 +327,7 @@ Public Class frmOption
         End If
     End Sub
 
-    Private Sub chkRtf_CheckedChanged(sender As Object, e As EventArgs) Handles chkRtf.CheckedChanged
+    Private Sub chkRtf_CheckedChanged(sender As Object, e As EventArgs) Handles chkRtf.CheckedChanged, chkTXT.CheckedChanged
         If chkDoc.Checked = False And chkDot.Checked = False And chkRtf.Checked = False And chkTXT.Checked = False Then 'if none are checked
             chkDoc.Checked = True
         End If

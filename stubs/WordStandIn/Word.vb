@@ -1,9 +1,10 @@
 ' Stand-in for Microsoft Word's automation server, for machines without Word (Mono on Linux).
 ' CreateObject("Word.Application") finds the Application class below by its ProgId. It holds
-' only the members that frmMain calls, and does the work on the file itself: .txt and .rtf files
-' as text; .docx, .docm and .dotx in the text of word/document.xml inside the zip. A file that it
-' can't read (a .doc or .dot binary, or an Open XML file that is not a zip, as a password-protected
-' one is) fails to open with an error, as it would in Word.
+' only the members that frmMain calls, and does the work on the file itself: .txt files as text;
+' .rtf files as text outside the control words; .docx, .docm and .dotx in the text of
+' word/document.xml inside the zip. A file that it can't read (a .doc or .dot binary, a text file
+' that is not UTF-8 or Unicode, or an Open XML file that is not a zip, as a password-protected one
+' is) fails to open with an error, as it would in Word.
 Imports System.IO
 Imports System.IO.Compression
 Imports System.Runtime.InteropServices
@@ -29,12 +30,16 @@ Public Class Document
     Private ReadOnly path As String
     Private ReadOnly zipBytes As Byte()
     Friend Body As String
+    Friend ReadOnly IsRtf As Boolean
 
     Friend Sub New(ByVal file As String)
         path = file
+        IsRtf = IO.Path.GetExtension(file).Equals(".rtf", StringComparison.OrdinalIgnoreCase)
         Select Case IO.Path.GetExtension(file).ToLowerInvariant
             Case ".txt", ".rtf"
-                Body = IO.File.ReadAllText(file)
+                ' UTF-16 with its byte order mark, else strict UTF-8: other bytes would be lost on saving.
+                Dim bytes = IO.File.ReadAllBytes(file)
+                Body = If(bytes.Length > 1 AndAlso bytes(0) = &HFF AndAlso bytes(1) = &HFE, Text.Encoding.Unicode, New Text.UTF8Encoding(False, True)).GetString(bytes)
             Case ".docx", ".docm", ".dotx"
                 zipBytes = IO.File.ReadAllBytes(file)
                 Using zip As New ZipArchive(New MemoryStream(zipBytes)), reader As New StreamReader(zip.GetEntry("word/document.xml").Open())
@@ -117,7 +122,7 @@ Public Class Find
     ''' <summary>
     ''' Replaces every FindText with ReplaceWith, matching case, and says whether any was found;
     ''' that is how frmMain calls it (MatchCase True, Replace wdReplaceAll). In a .docx only the
-    ''' text of each w:t element is searched.
+    ''' text of each w:t element is searched, not its entities; in an .rtf not its control words.
     ''' </summary>
     Public Function Execute(ByVal FindText As Object, ByVal MatchCase As Object, ByVal MatchWholeWord As Object, ByVal MatchWildcards As Object,
                             ByVal MatchSoundsLike As Object, ByVal MatchAllWordForms As Object, ByVal Forward As Object, ByVal Wrap As Object,
@@ -128,16 +133,32 @@ Public Class Find
             find = xmlText(find)
             replacement = xmlText(replacement)
             doc.Body = Regex.Replace(doc.Body, "(<w:t(?:\s[^>]*)?>)([^<]*)(</w:t>)",
-                Function(m)
-                    If Not m.Groups(2).Value.Contains(find) Then Return m.Value
-                    found = True
-                    Return m.Groups(1).Value & m.Groups(2).Value.Replace(find, replacement) & m.Groups(3).Value
-                End Function)
+                Function(m) m.Groups(1).Value & replaceText(m.Groups(2).Value, find, replacement, "&#?\w+;", found) & m.Groups(3).Value)
+        ElseIf doc.IsRtf Then
+            doc.Body = replaceText(doc.Body, rtfText(find), rtfText(replacement), "\\[a-zA-Z]+-?\d* ?|\\'[0-9a-fA-F]{2}|\\[\s\S]", found)
         ElseIf doc.Body.Contains(find) Then
             found = True
             doc.Body = doc.Body.Replace(find, replacement)
         End If
         Return found
+    End Function
+
+    ''' <summary>Replaces find in text, but not where it stands inside a match of markup.</summary>
+    Private Shared Function replaceText(ByVal text As String, ByVal find As String, ByVal replacement As String, ByVal markup As String, ByRef found As Boolean) As String
+        Dim hit = False
+        text = Regex.Replace(text, "(" & Regex.Escape(find) & ")|" & markup,
+            Function(m)
+                If Not m.Groups(1).Success Then Return m.Value
+                hit = True
+                Return replacement
+            End Function)
+        found = found OrElse hit
+        Return text
+    End Function
+
+    ''' <summary>Text as RTF writes it: \, { and } escaped, and other than ASCII as \uN?.</summary>
+    Private Shared Function rtfText(ByVal text As String) As String
+        Return Regex.Replace(text, "[\\{}]|[^\x00-\x7F]", Function(m) If(AscW(m.Value) < 128, "\" & m.Value, "\u" & ((AscW(m.Value) + 32768) Mod 65536 - 32768) & "?"))
     End Function
 
     Private Shared Function xmlText(ByVal text As String) As String

@@ -24,6 +24,11 @@ Public Class FileListTests
                                          o.chkTXT.Checked = True
                                      End Sub)
                    Assert.Equal({"B.DOCX", "a1.doc", "c2.rtf", "d.txt", "g.rtf"}, Ui.Listed.Take(1).Concat(Ui.Listed.Skip(1).OrderBy(Function(n) n)))
+                   addFolder(folder, Sub(o)
+                                         o.chkRtf.Checked = False
+                                         o.chkTXT.Checked = False
+                                     End Sub)
+                   Assert.Equal("f.docx", Ui.Listed.Last)
                    Assert.Empty(Ui.Messages)
                End Sub)
     End Sub

@@ -19,7 +19,7 @@ Public Class RunTests
     ''' <summary>Lists the files and the pairs, and runs Start from the start panel as choose sets it.</summary>
     Private Shared Sub start(ByVal files As String(), ByVal choose As Action(Of frmOption), ParamArray more As Ui.Reply())
         Main.lstFiles.Items.AddRange(files)
-        For Each pair In {"cat|dog", "|x", "mat|rug", "hat|cap"}
+        For Each pair In {"cat|dog", "|x", "mat|rug", "hat|câp", "par|section", "amp|and"}
             Main.dgvWords.Rows.Add(pair.Split("|"c))
         Next
         Ui.Answer(Ui.OnOptions(Sub(o)
@@ -39,17 +39,18 @@ Public Class RunTests
                    File.WriteAllText(Path.Combine(folder, "letter.rtf"), "{\rtf1\ansi " & Text & "\par}")
                    File.WriteAllText(Path.Combine(folder, "locked.docx"), "encrypted, not a zip")
                    File.WriteAllText(Path.Combine(folder, "old.doc"), "binary")
-                   Dim files = {"note.txt", "letter.rtf", "report.docx", "locked.docx", "old.doc"}.Select(Function(n) Path.Combine(folder, n)).ToArray
-                   docx(files(2), Text)
+                   File.WriteAllBytes(Path.Combine(folder, "ansi.txt"), {&H63, &H61, &H74, &HE9})
+                   Dim files = {"note.txt", "letter.rtf", "report.docx", "locked.docx", "old.doc", "ansi.txt"}.Select(Function(n) Path.Combine(folder, n)).ToArray
+                   docx(files(2), Text & " A&amp;B")
                    start(files, Sub(o)
                                     o.txtTargetFolder.Text = out
                                     o.chkClearHighlights.Checked = True
                                 End Sub)
-                   Const replaced = "The dog sat on the rug with a cap."
+                   Const replaced = "The dog sat on the rug with a câp."
                    Assert.Equal(replaced, File.ReadAllText(Path.Combine(out, "noteWSR.txt")))
-                   Assert.Equal("{\rtf1\ansi " & replaced & "\par}", File.ReadAllText(Path.Combine(out, "letterWSR.rtf")))
+                   Assert.Equal("{\rtf1\ansi The dog sat on the rug with a c\u226?p.\par}", File.ReadAllText(Path.Combine(out, "letterWSR.rtf")))
                    Dim xml = documentXml(Path.Combine(out, "reportWSR.docx"))
-                   Assert.Contains("<w:t>" & replaced & "</w:t>", xml)
+                   Assert.Contains("<w:t>" & replaced & " A&amp;B</w:t>", xml)
                    Assert.DoesNotContain("highlight", xml)
                    Assert.Equal({"letterWSR.rtf", "noteWSR.txt", "reportWSR.docx", "FindReplace.log"}.OrderBy(Function(n) n), Directory.GetFiles(out).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n))
                    Dim log = File.ReadAllLines(Path.Combine(out, "FindReplace.log"))
@@ -57,6 +58,7 @@ Public Class RunTests
                    Assert.Equal(files(0) & ": " & Main.msg(14, "cat, mat, hat"), log(0))
                    Assert.StartsWith(files(3) & ": " & Main.msg(17, ""), log(3))
                    Assert.StartsWith(files(4) & ": " & Main.msg(17, ""), log(4))
+                   Assert.StartsWith(files(5) & ": " & Main.msg(17, ""), log(5))
                    Assert.Equal({Main.msg(6, 3)}, Ui.Messages)
                End Sub)
     End Sub
