@@ -34,8 +34,9 @@ Public Class Document
 
     Friend Sub New(ByVal file As String)
         path = file
-        IsRtf = IO.Path.GetExtension(file).Equals(".rtf", StringComparison.OrdinalIgnoreCase)
-        Select Case IO.Path.GetExtension(file).ToLowerInvariant
+        Dim extension = IO.Path.GetExtension(file).ToLowerInvariant
+        IsRtf = extension = ".rtf"
+        Select Case extension
             Case ".txt", ".rtf"
                 ' UTF-16 with its byte order mark, else strict UTF-8: other bytes would be lost on saving.
                 Dim bytes = IO.File.ReadAllBytes(file)
