@@ -39,7 +39,7 @@ Partial Class frmOption
         Me.cmdProcess = New System.Windows.Forms.Button()
         Me.txtTargetFolder = New System.Windows.Forms.TextBox()
         Me.chkTargetFolder = New System.Windows.Forms.CheckBox()
-        Me.lblSuffix = New System.Windows.Forms.CheckBox()
+        Me.chkSuffix = New System.Windows.Forms.CheckBox()
         Me.panelProcessing = New System.Windows.Forms.Panel()
         Me.cmdStop = New System.Windows.Forms.Button()
         Me.Panel73 = New System.Windows.Forms.Panel()
@@ -76,7 +76,7 @@ Partial Class frmOption
         Me.btnCancelLoad = New System.Windows.Forms.Button()
         Me.panelImport = New System.Windows.Forms.Panel()
         Me.btnImportWords = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.btnCancelImport = New System.Windows.Forms.Button()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.Panel4 = New System.Windows.Forms.Panel()
         Me.chkAppendWords = New System.Windows.Forms.CheckBox()
@@ -84,7 +84,7 @@ Partial Class frmOption
         Me.optWordOnly = New System.Windows.Forms.RadioButton()
         Me.panelFilter = New System.Windows.Forms.Panel()
         Me.btnFilterFileList = New System.Windows.Forms.Button()
-        Me.Button4 = New System.Windows.Forms.Button()
+        Me.btnCancelFilter = New System.Windows.Forms.Button()
         Me.Panel10 = New System.Windows.Forms.Panel()
         Me.panelFilterName = New System.Windows.Forms.Panel()
         Me.chkNumbers = New System.Windows.Forms.CheckBox()
@@ -92,7 +92,7 @@ Partial Class frmOption
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Panel12 = New System.Windows.Forms.Panel()
         Me.txtCustomText = New System.Windows.Forms.TextBox()
-        Me.RadioButton2 = New System.Windows.Forms.RadioButton()
+        Me.optNotContains = New System.Windows.Forms.RadioButton()
         Me.optContains = New System.Windows.Forms.RadioButton()
         Me.panelFilterExt = New System.Windows.Forms.Panel()
         Me.chkListTxt = New System.Windows.Forms.CheckBox()
@@ -133,7 +133,7 @@ Partial Class frmOption
         Me.panelProcess.Controls.Add(Me.cmdProcess)
         Me.panelProcess.Controls.Add(Me.txtTargetFolder)
         Me.panelProcess.Controls.Add(Me.chkTargetFolder)
-        Me.panelProcess.Controls.Add(Me.lblSuffix)
+        Me.panelProcess.Controls.Add(Me.chkSuffix)
         resources.ApplyResources(Me.panelProcess, "panelProcess")
         Me.panelProcess.Name = "panelProcess"
         '
@@ -255,14 +255,14 @@ Partial Class frmOption
         Me.chkTargetFolder.Name = "chkTargetFolder"
         Me.chkTargetFolder.UseVisualStyleBackColor = True
         '
-        'lblSuffix
+        'chkSuffix
         '
-        resources.ApplyResources(Me.lblSuffix, "lblSuffix")
-        Me.lblSuffix.Checked = True
-        Me.lblSuffix.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.lblSuffix.ForeColor = System.Drawing.Color.IndianRed
-        Me.lblSuffix.Name = "lblSuffix"
-        Me.lblSuffix.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.chkSuffix, "chkSuffix")
+        Me.chkSuffix.Checked = True
+        Me.chkSuffix.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.chkSuffix.ForeColor = System.Drawing.Color.IndianRed
+        Me.chkSuffix.Name = "chkSuffix"
+        Me.chkSuffix.UseVisualStyleBackColor = True
         '
         'panelProcessing
         '
@@ -540,7 +540,7 @@ Partial Class frmOption
         '
         Me.panelImport.BackColor = System.Drawing.Color.Transparent
         Me.panelImport.Controls.Add(Me.btnImportWords)
-        Me.panelImport.Controls.Add(Me.Button2)
+        Me.panelImport.Controls.Add(Me.btnCancelImport)
         Me.panelImport.Controls.Add(Me.Panel2)
         Me.panelImport.Controls.Add(Me.Panel4)
         Me.panelImport.Controls.Add(Me.chkAppendWords)
@@ -557,12 +557,12 @@ Partial Class frmOption
         Me.btnImportWords.Name = "btnImportWords"
         Me.btnImportWords.UseVisualStyleBackColor = True
         '
-        'Button2
+        'btnCancelImport
         '
-        resources.ApplyResources(Me.Button2, "Button2")
-        Me.Button2.ForeColor = System.Drawing.Color.IndianRed
-        Me.Button2.Name = "Button2"
-        Me.Button2.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.btnCancelImport, "btnCancelImport")
+        Me.btnCancelImport.ForeColor = System.Drawing.Color.IndianRed
+        Me.btnCancelImport.Name = "btnCancelImport"
+        Me.btnCancelImport.UseVisualStyleBackColor = True
         '
         'Panel2
         '
@@ -603,7 +603,7 @@ Partial Class frmOption
         '
         Me.panelFilter.BackColor = System.Drawing.Color.Transparent
         Me.panelFilter.Controls.Add(Me.btnFilterFileList)
-        Me.panelFilter.Controls.Add(Me.Button4)
+        Me.panelFilter.Controls.Add(Me.btnCancelFilter)
         Me.panelFilter.Controls.Add(Me.Panel10)
         Me.panelFilter.Controls.Add(Me.panelFilterName)
         Me.panelFilter.Controls.Add(Me.panelFilterExt)
@@ -618,12 +618,12 @@ Partial Class frmOption
         Me.btnFilterFileList.Name = "btnFilterFileList"
         Me.btnFilterFileList.UseVisualStyleBackColor = True
         '
-        'Button4
+        'btnCancelFilter
         '
-        resources.ApplyResources(Me.Button4, "Button4")
-        Me.Button4.ForeColor = System.Drawing.Color.IndianRed
-        Me.Button4.Name = "Button4"
-        Me.Button4.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.btnCancelFilter, "btnCancelFilter")
+        Me.btnCancelFilter.ForeColor = System.Drawing.Color.IndianRed
+        Me.btnCancelFilter.Name = "btnCancelFilter"
+        Me.btnCancelFilter.UseVisualStyleBackColor = True
         '
         'Panel10
         '
@@ -638,7 +638,7 @@ Partial Class frmOption
         Me.panelFilterName.Controls.Add(Me.Label1)
         Me.panelFilterName.Controls.Add(Me.Panel12)
         Me.panelFilterName.Controls.Add(Me.txtCustomText)
-        Me.panelFilterName.Controls.Add(Me.RadioButton2)
+        Me.panelFilterName.Controls.Add(Me.optNotContains)
         Me.panelFilterName.Controls.Add(Me.optContains)
         resources.ApplyResources(Me.panelFilterName, "panelFilterName")
         Me.panelFilterName.Name = "panelFilterName"
@@ -681,12 +681,12 @@ Partial Class frmOption
         Me.txtCustomText.ForeColor = System.Drawing.Color.DimGray
         Me.txtCustomText.Name = "txtCustomText"
         '
-        'RadioButton2
+        'optNotContains
         '
-        resources.ApplyResources(Me.RadioButton2, "RadioButton2")
-        Me.RadioButton2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(52, Byte), Integer), CType(CType(96, Byte), Integer), CType(CType(133, Byte), Integer))
-        Me.RadioButton2.Name = "RadioButton2"
-        Me.RadioButton2.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.optNotContains, "optNotContains")
+        Me.optNotContains.ForeColor = System.Drawing.Color.FromArgb(CType(CType(52, Byte), Integer), CType(CType(96, Byte), Integer), CType(CType(133, Byte), Integer))
+        Me.optNotContains.Name = "optNotContains"
+        Me.optNotContains.UseVisualStyleBackColor = True
         '
         'optContains
         '
@@ -862,7 +862,7 @@ Partial Class frmOption
     Friend WithEvents btnOpenWordList As System.Windows.Forms.Button
     Friend WithEvents btnCancelLoad As System.Windows.Forms.Button
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
-    Friend WithEvents lblSuffix As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSuffix As System.Windows.Forms.CheckBox
     Friend WithEvents panelImport As System.Windows.Forms.Panel
     Friend WithEvents chkAppendWords As System.Windows.Forms.CheckBox
     Friend WithEvents optWordAll As System.Windows.Forms.RadioButton
@@ -871,7 +871,7 @@ Partial Class frmOption
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents Panel4 As System.Windows.Forms.Panel
     Friend WithEvents btnImportWords As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents btnCancelImport As System.Windows.Forms.Button
     Friend WithEvents chkTXT As System.Windows.Forms.CheckBox
     Friend WithEvents chkDot As System.Windows.Forms.CheckBox
     Friend WithEvents chkRtf As System.Windows.Forms.CheckBox
@@ -879,7 +879,7 @@ Partial Class frmOption
     Friend WithEvents Panel7 As System.Windows.Forms.Panel
     Friend WithEvents panelFilter As System.Windows.Forms.Panel
     Friend WithEvents btnFilterFileList As System.Windows.Forms.Button
-    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents btnCancelFilter As System.Windows.Forms.Button
     Friend WithEvents Panel10 As System.Windows.Forms.Panel
     Friend WithEvents Panel9 As System.Windows.Forms.Panel
     Friend WithEvents chkListTxt As System.Windows.Forms.CheckBox
@@ -894,7 +894,7 @@ Partial Class frmOption
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Panel12 As System.Windows.Forms.Panel
     Friend WithEvents txtCustomText As System.Windows.Forms.TextBox
-    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents optNotContains As System.Windows.Forms.RadioButton
     Friend WithEvents optContains As System.Windows.Forms.RadioButton
     Friend WithEvents chkCustomText As System.Windows.Forms.CheckBox
     Friend WithEvents chkNumbers As System.Windows.Forms.CheckBox

@@ -270,7 +270,7 @@ Public Class frmOption
         Me.Hide()
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click, Button4.Click
+    Private Sub btnCancelImport_Click(sender As Object, e As EventArgs) Handles btnCancelImport.Click, btnCancelFilter.Click
         Me.Close()
     End Sub
 
@@ -420,8 +420,8 @@ Public Class frmOption
         GlobalVariables.pauseProcess = False
     End Sub
 
-    Private Sub lblSuffix_CheckedChanged(sender As Object, e As EventArgs) Handles lblSuffix.CheckedChanged
-        If lblSuffix.Checked = True Then 'set suffix
+    Private Sub chkSuffix_CheckedChanged(sender As Object, e As EventArgs) Handles chkSuffix.CheckedChanged
+        If chkSuffix.Checked = True Then 'set suffix
             ' Checking the box always refills the default suffix. Unchecking it empties the field
             ' and locks it.
             txtSuffix.Text = "WSR"

@@ -108,7 +108,7 @@ Public Class FileListTests
                    filter(Main.btnFilterName, Sub(o) o.optContains.Checked = True)
                    Assert.Equal({"Plan2.doc", "memo7.txt"}, Ui.Listed)
                    filter(Main.btnFilterName, Sub(o)
-                                                  o.RadioButton2.Checked = True
+                                                  o.optNotContains.Checked = True
                                                   o.chkCustomText.Checked = True
                                                   o.txtCustomText.Text = "PLAN"
                                               End Sub)

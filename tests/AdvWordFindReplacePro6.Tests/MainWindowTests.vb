@@ -9,8 +9,8 @@ Public Class MainWindowTests
                    Main.lstFiles.Items.Add("a.txt")
                    Main.dgvWords.Rows.Add("cat", "dog")
                    For Each c In {"btnAddFolder panelSearchDir btnCancelSer", "btnLoadWords panelLoadWords btnCancelLoad",
-                                  "btnImportWords panelImport Button2", "btnFilterExt panelFilterExt Button4",
-                                  "btnFilterName panelFilterName Button4", "btnStart panelProcess cmdCancel"}
+                                  "btnImportWords panelImport btnCancelImport", "btnFilterExt panelFilterExt btnCancelFilter",
+                                  "btnFilterName panelFilterName btnCancelFilter", "btnStart panelProcess cmdCancel"}
                        Dim names = c.Split(" "c)
                        Dim shown As Panel = Nothing
                        Ui.Answer(Ui.OnOptions(Sub(o)

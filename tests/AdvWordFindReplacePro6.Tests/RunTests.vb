@@ -72,7 +72,7 @@ Public Class RunTests
                    File.WriteAllText(made, "old")
                    start({source}, Sub(o)
                                        o.txtTargetFolder.Text = out
-                                       o.lblSuffix.Checked = False
+                                       o.chkSuffix.Checked = False
                                        o.chkOverWrite.Checked = False
                                    End Sub)
                    Assert.Equal("old", File.ReadAllText(made))
@@ -88,14 +88,14 @@ Public Class RunTests
                    Main.dgvWords.Rows.Clear()
                    start({source}, Sub(o)
                                        o.chkSameFolder.Checked = True
-                                       o.lblSuffix.Checked = True
+                                       o.chkSuffix.Checked = True
                                        o.txtSuffix.Text = "X"
                                    End Sub)
                    Assert.Equal("dog", File.ReadAllText(Path.Combine(folder, "aX.txt")))
                    Assert.Equal("cat", File.ReadAllText(source))
                    Main.lstFiles.Items.Clear()
                    Main.dgvWords.Rows.Clear()
-                   start({source}, Sub(o) o.lblSuffix.Checked = False)
+                   start({source}, Sub(o) o.chkSuffix.Checked = False)
                    Assert.Equal("dog", File.ReadAllText(source))
                    Assert.Equal({Main.msg(6, 0), Main.msg(6, 1), Main.msg(6, 1), Main.msg(6, 1)}, Ui.Messages)
                End Sub)
