@@ -129,7 +129,6 @@ Public Class frmOption
         pnl.Visible = True
     End Sub
     Private Sub cmdTargetFolder_Click(sender As Object, e As EventArgs) Handles cmdTargetFolder.Click
-        Dim pfolder As String = txtTargetFolder.Text
         Dim FolderDlg As New FolderBrowserDialog
         FolderDlg.Description = frmMain.lstAlertBox.Items(76).ToString
         FolderDlg.ShowDialog() 'open folder dialog
