@@ -147,7 +147,7 @@ Public Class frmOption
     ''' This handles Click, not CheckedChanged. When chkSameFolder sets this box in code, this
     ''' handler does not fire again, so the two handlers cannot call each other back and forth.
     ''' </summary>
-    Private Sub chkTargetFolder_CheckedChanged(sender As Object, e As EventArgs) Handles chkTargetFolder.Click
+    Private Sub chkTargetFolder_Click(sender As Object, e As EventArgs) Handles chkTargetFolder.Click
         If chkTargetFolder.Checked = True Then 'control other check box
             chkSameFolder.Checked = False
             sameFolder = False
